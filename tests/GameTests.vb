@@ -1,5 +1,3 @@
-Imports System.Text.RegularExpressions
-
 ''' <summary>
 ''' One test a job of shared/JOBS.md, each through Form1's own buttons and menu items, then the
 ''' rules those jobs rest on.
