@@ -46,13 +46,10 @@ Module Ui
         Return form
     End Function
 
-    ''' <summary>Round i's winning button, read from Form1's private atari array.</summary>
+    ''' <summary>The round's winning button, read from Form1's private atari array.</summary>
     Function Winner(ByVal form As Form1, ByVal round As Integer) As Integer
-        Return CInt(Atari(form)(round, 1))
-    End Function
-
-    Function Atari(ByVal form As Form1) As String(,)
-        Return CType(GetType(Form1).GetField("atari", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), String(,))
+        Dim atari = CType(GetType(Form1).GetField("atari", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), String(,))
+        Return CInt(atari(round, 1))
     End Function
 
     Function Winners(ByVal form As Form1) As Integer()
