@@ -124,6 +124,7 @@ ErrorHandler:
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim se As String
         se = ESTARTF()
+        Randomize()
         INI()
     End Sub
     Private Sub スタートToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles スタートToolStripMenuItem.Click

@@ -6,7 +6,15 @@ Public Class GameTests
 
     <Fact>
     Sub StartOpensStageOneWithEveryButtonAndHint()
+        ' Both starts begin from the same generator state, as two launches of the program do, and
+        ' the later one comes a little later by the clock.
+        Rnd(-1)
+        Dim earlier = Started()
+        Threading.Thread.Sleep(20)
+        Rnd(-1)
         Dim form = Started()
+        Assert.NotEqual(Winners(earlier), Winners(form))
+        earlier.Close()
         Assert.Equal("Sollevex（OneShot）", form.Text)
         Assert.Equal("ステージ:1", Stage(form))
         Assert.Equal(Enumerable.Range(1, 10), Visible(form))
