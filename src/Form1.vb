@@ -482,7 +482,8 @@ ErrorHandler:
 
     End Sub
     ''' <summary>
-    ''' Writes the claim file, opens it and starts a new game.
+    ''' Writes the claim file, opens it and starts a new game. When Cong.ini can't be written, says
+    ''' so and stays at round 10, so the winning click can write it again.
     ''' </summary>
     Private Sub cong()
         Dim intFileNo As Integer
@@ -531,12 +532,16 @@ ErrorHandler:
         WriteLine(intFileNo, "―――――――――――――――――――――――")
         WriteLine(intFileNo, "ここまで。")
         FileClose(intFileNo)
+        ' The claim is saved, so a Notepad that can't be started doesn't hold back the new game.
+        On Error Resume Next
         ' Relative path, so Notepad opens the same file FileOpen wrote in the current directory.
         Process.Start("notepad.exe", Chr(34) & ".\Cong.ini" & Chr(34))
         INI()
+        Exit Sub
 ErrorHandler:
         FileClose(intFileNo)
-        Resume Next
+        cIndex = 10
+        MsgBox("Cong.ini を保存できませんでした。" & vbCr & Err.Description & vbCr & "もう一度最後のボタンを押すと保存し直します。")
 
     End Sub
     ''' <summary>

@@ -137,12 +137,18 @@ Public Class GameTests
         File.Delete("Cong.ini")
         Dim form = Started()
         Dim won = Winners(form)
-        Dim seen = Dialogs(Sub()
-                               For Each n In won
-                                   Numbered(form, n).PerformClick()
-                               Next
-                           End Sub)
-        Assert.Equal({"おめでとう！全問正解です。"}, seen)
+        ' While the file can't be written the win is kept at round 10, and its button writes it later.
+        Using File.Open("Cong.ini", FileMode.Create, FileAccess.Write, FileShare.None)
+            Dim refused = Dialogs(Sub()
+                                      For Each n In won
+                                          Numbered(form, n).PerformClick()
+                                      Next
+                                  End Sub)
+            Assert.Equal("おめでとう！全問正解です。", refused(0))
+            Assert.StartsWith("Cong.ini を保存できませんでした。", refused(1))
+        End Using
+        Assert.Equal("ステージ:10", Stage(form))
+        Assert.Equal({"おめでとう！全問正解です。"}, Dialogs(Sub() Numbered(form, won(9)).PerformClick()))
         Dim lines = File.ReadAllLines("Cong.ini").Select(Function(l) l.Trim(Chr(34))).ToList()
         Assert.Equal("おめでとうございます。", lines(1))
         Dim dated = lines.FindIndex(Function(l) Regex.IsMatch(l, "^\d{8} \d\d:\d\d:\d\d$"))
