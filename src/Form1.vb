@@ -515,7 +515,7 @@ ErrorHandler:
         WriteLine(intFileNo, "あなたのメールアドレス　＿＿＿＠＿＿＿＿＿＿")
         WriteLine(intFileNo, "")
 
-        WriteLine(intFileNo, Format(Now, "yyyyMMdd hh:mm:ss"))
+        WriteLine(intFileNo, Format(Now, "yyyyMMdd HH:mm:ss"))
 
         For i = 1 To 10
 
