@@ -122,8 +122,7 @@ ErrorHandler:
 
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim se As String
-        se = ESTARTF()
+        ESTARTF()
         Randomize()
         INI()
     End Sub
@@ -372,7 +371,6 @@ ErrorHandler:
         Dim i As Integer = 0
         Dim a As Integer = 1
         Dim ch(3) As Integer
-        Dim a1 As String = ""
 
         For a = 1 To 2
             ch(a) = 0
