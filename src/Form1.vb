@@ -12,7 +12,7 @@ Public Class Form1
     ''' <summary>
     ''' Set to 1 while a second chance is armed; the first wrong click consumes it.
     ''' </summary>
-    Dim onceage As Integer = 0
+    Dim onceMore As Integer = 0
     ''' <summary>
     ''' Row 0 is unused. Column 1 holds round i's winning button as text "1" to "10"; column 2 holds
     ''' the button clicked to clear it and stays blank until then.
@@ -61,7 +61,7 @@ ErrorHandler:
         Dim n As String = ""
         cIndex = 1
         mesize = 0
-        onceage = 0
+        onceMore = 0
         ToolStripStatusLabel1.Text = "ステージ:1"
         ToolStripMenuItem2.Visible = True
         AIToolStripMenuItem.Visible = True
@@ -142,9 +142,9 @@ ErrorHandler:
             INI2()
         Else
             ' A miss with a second chance armed hides the button so it cannot be picked again.
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button1.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 ' Any other miss discards all progress and redraws every winner.
@@ -161,9 +161,9 @@ ErrorHandler:
             atari(cIndex, 2) = "2"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button2.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -179,9 +179,9 @@ ErrorHandler:
             atari(cIndex, 2) = "3"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button3.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -197,9 +197,9 @@ ErrorHandler:
             atari(cIndex, 2) = "4"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button4.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -214,9 +214,9 @@ ErrorHandler:
             atari(cIndex, 2) = "5"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button5.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -230,9 +230,9 @@ ErrorHandler:
             atari(cIndex, 2) = "6"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button6.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -246,9 +246,9 @@ ErrorHandler:
             atari(cIndex, 2) = "7"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button7.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -263,9 +263,9 @@ ErrorHandler:
             atari(cIndex, 2) = "8"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button8.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -279,9 +279,9 @@ ErrorHandler:
             atari(cIndex, 2) = "9"
             INI2()
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button9.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -297,9 +297,9 @@ ErrorHandler:
             INI2()
 
         Else
-            If onceage = 1 Then
+            If onceMore = 1 Then
                 Button10.Visible = False
-                onceage = 0
+                onceMore = 0
             Else
                 MsgBox("残念！")
                 INI()
@@ -460,7 +460,7 @@ ErrorHandler:
     ''' Arms one forgiven miss for the rest of the game.
     ''' </summary>
     Private Sub OnceMoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OnceMoreToolStripMenuItem.Click
-        onceage = 1
+        onceMore = 1
         OnceMoreToolStripMenuItem.Visible = False
 
     End Sub
