@@ -586,6 +586,8 @@ ErrorHandler:
 
         '＜暗号化処理＞
         For i = 1 To maxLen
+            ' Past the end, positions wrap as i Mod Len + 1, e.g. length 11 gives i=12 -> 2 and
+            ' i=22 -> 1.
             '１文字取り出す
             c = Asc(Mid(mask, CInt(IIf(i > Len(mask), i Mod Len(mask) + 1, i)), 1)) - maskNum
 
@@ -594,8 +596,6 @@ ErrorHandler:
 
             '文字を暗号文字に変換
             j = Asc(workStr) + c
-            ' Past the end, positions wrap as i Mod Len + 1, e.g. length 11 gives i=12 -> 2 and
-            ' i=22 -> 1.
             Dim tc As Integer = j
             Dim tcResult As Integer = 0
             Do
