@@ -1,6 +1,6 @@
 ''' <summary>
-''' One test a job of shared/JOBS.md, each through Form1's own buttons and menu items, then the
-''' rules those jobs rest on.
+''' One test for each thing a player does, each through Form1's own buttons and menu items, then
+''' the rules those rest on.
 ''' </summary>
 Public Class GameTests
 
